@@ -34,12 +34,12 @@ Public Class Form1
         Dim IsimSonuc As String
         Dim isimKalan, IsimYen As String
 
-        ' The path is split at the last backslash. For example, "C:\a\b_ş.txt" gives the name
+        ' The path is split at the last folder separator. For example, "C:\a\b_ş.txt" gives the name
         ' "b_ş.txt" and the folder "C:\a\". Only the name part is cleaned.
-        isimKalan = Gelen.Substring(Gelen.ToString.LastIndexOf("\") + 1)
+        isimKalan = Gelen.Substring(Gelen.ToString.LastIndexOf(Path.DirectorySeparatorChar) + 1)
 
         IsimSonuc = IsimIzle(isimKalan)
-        Klasor = Gelen.Substring(0, Gelen.ToString.LastIndexOf("\") + 1)
+        Klasor = Gelen.Substring(0, Gelen.ToString.LastIndexOf(Path.DirectorySeparatorChar) + 1)
         If isimKalan = IsimSonuc Then
             IsimYen = "1" ' değişmeyecek, sonucu aynı
             Return IsimYen

@@ -145,10 +145,14 @@ Public Class Form1
         End If
 
         ' The counters add up over all folders. The label is rewritten after each folder, so it
-        ' ends by showing the totals.
+        ' ends by showing the totals. A folder whose files can't be read is skipped.
         For index As Integer = 0 To Me.ListBox1.Items.Count - 1
             DosyaAdiDizi = Nothing
-            DosyaAdiDizi = Directory.GetFiles(Me.ListBox1.Items.Item(index))
+            Try
+                DosyaAdiDizi = Directory.GetFiles(Me.ListBox1.Items.Item(index))
+            Catch ex As Exception
+                Debug.WriteLine("**ERROR** : " & ex.Message.ToString)
+            End Try
             If Not DosyaAdiDizi Is Nothing Then
                 For index1 As Integer = 0 To UBound(DosyaAdiDizi)
                     Sonuc1 = isimdegistir(DosyaAdiDizi(index1))

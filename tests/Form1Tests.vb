@@ -105,7 +105,10 @@ Public Class Form1Tests
         Dosya(Path.Combine("Müzik", "a_b.txt"))
         Dosya(Path.Combine("Müzik", "a b.txt"))
         Dosya("üst_ş.txt")
+        Dim Tasinan As String = Path.GetDirectoryName(Dosya(Path.Combine("taşınan", "ş.txt")))
         Sec("OK")
+        ' A listed folder that is gone by the time of the rename is skipped; the others still run.
+        Directory.Delete(Tasinan, True)
         Tikla(Pencere.ToolStripButton2, "Yes")
 
         For Each Yol As String In {Path.Combine("alt_bir", "sarki 1.txt"), Path.Combine("alt_bir", "plain.txt"), Path.Combine("alt_bir", "içi", "Odev son.txt"), Path.Combine("Müzik", "a_b.txt"), "üst_ş.txt"}

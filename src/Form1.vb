@@ -16,7 +16,7 @@ Public Class Form1
             For index As Integer = LBound(DirInfo) To UBound(DirInfo)
                 Me.ListBox1.Items.Add(DirInfo(index))
                 ' Each subfolder is listed before its own children. The selected folder itself is
-                ' never added, so only files inside its subfolders get renamed.
+                ' never added; the rename loop takes its files before those of the list.
                 Call KlasorAl(DirInfo(index))
             Next
         End If
@@ -144,12 +144,13 @@ Public Class Form1
             Exit Sub
         End If
 
-        ' The counters add up over all folders. The label is rewritten after each folder, so it
+        ' Index -1 stands for the selected folder itself, then come the listed subfolders. The
+        ' counters add up over all folders. The label is rewritten after each folder, so it
         ' ends by showing the totals. A folder whose files can't be read is skipped.
-        For index As Integer = 0 To Me.ListBox1.Items.Count - 1
+        For index As Integer = -1 To Me.ListBox1.Items.Count - 1
             DosyaAdiDizi = Nothing
             Try
-                DosyaAdiDizi = Directory.GetFiles(Me.ListBox1.Items.Item(index))
+                DosyaAdiDizi = Directory.GetFiles(If(index < 0, FolderBrowserDialog1.SelectedPath, Me.ListBox1.Items.Item(index)))
             Catch ex As Exception
                 Debug.WriteLine("**ERROR** : " & ex.Message.ToString)
             End Try

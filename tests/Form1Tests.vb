@@ -98,7 +98,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub IsimDegisikligiAltKlasorlerdekiDosyalariTemizler()
+    Public Sub IsimDegisikligiKlasorVeAltKlasorlerdekiDosyalariTemizler()
         Dosya(Path.Combine("alt_bir", "şarkı_1.txt"))
         Dosya(Path.Combine("alt_bir", "plain.txt"))
         Dosya(Path.Combine("alt_bir", "içi", "Ödev__son.txt"))
@@ -111,10 +111,10 @@ Public Class Form1Tests
         Directory.Delete(Tasinan, True)
         Tikla(Pencere.ToolStripButton2, "Yes")
 
-        For Each Yol As String In {Path.Combine("alt_bir", "sarki 1.txt"), Path.Combine("alt_bir", "plain.txt"), Path.Combine("alt_bir", "içi", "Odev son.txt"), Path.Combine("Müzik", "a_b.txt"), "üst_ş.txt"}
+        For Each Yol As String In {Path.Combine("alt_bir", "sarki 1.txt"), Path.Combine("alt_bir", "plain.txt"), Path.Combine("alt_bir", "içi", "Odev son.txt"), Path.Combine("Müzik", "a_b.txt"), "ust s.txt"}
             Assert.True(File.Exists(Path.Combine(Kok, Yol)), Yol)
         Next
-        Assert.EndsWith("Değişen (2),  Atlanan (2),  Değiştirilemeyen (1)", Pencere.ToolStripStatusLabel1.Text)
+        Assert.EndsWith("Değişen (3),  Atlanan (2),  Değiştirilemeyen (1)", Pencere.ToolStripStatusLabel1.Text)
     End Sub
 
     <Fact>

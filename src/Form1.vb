@@ -96,10 +96,10 @@ Public Class Form1
         End If
 
         secildi = FolderBrowserDialog1.ShowDialog()
-        ' ShowDialog returns a DialogResult, where 1 is OK. secildi keeps this value so the rename
-        ' button runs only after the latest dialog was confirmed. A later cancel stores 2 and
+        ' ShowDialog returns a DialogResult. secildi keeps this value so the rename button runs
+        ' only after the latest dialog was confirmed with OK. A later cancel stores Cancel and
         ' blocks it again.
-        If secildi = 1 Then
+        If secildi = DialogResult.OK Then
             Me.GroupBox1.Text = FolderBrowserDialog1.SelectedPath
             Me.ToolStripStatusLabel1.Text = "Seçilen Klasör, " & FolderBrowserDialog1.SelectedPath
             Me.ListBox1.Items.Clear()
@@ -123,7 +123,7 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
-        If secildi <> 1 Then
+        If secildi <> DialogResult.OK Then
             MessageBox.Show("Klasör seçmeden dosya isimlerini değiştiremezsiniz.", "Uyarı", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If

@@ -8,7 +8,7 @@ Public Class Form1
         Try
             DirInfo = Directory.GetDirectories(Klasor)
         Catch Ex As Exception
-            Debug.WriteLine("**ERROR** : " & Ex.Message.ToString)
+            Debug.WriteLine("**ERROR** : " & Ex.Message)
         End Try
         ' DirInfo stays Nothing when listing fails, so an unreadable folder is skipped without
         ' stopping the walk of its siblings.
@@ -36,10 +36,10 @@ Public Class Form1
 
         ' The path is split at the last folder separator. For example, "C:\a\b_ş.txt" gives the name
         ' "b_ş.txt" and the folder "C:\a\". Only the name part is cleaned.
-        isimKalan = Gelen.Substring(Gelen.ToString.LastIndexOf(Path.DirectorySeparatorChar) + 1)
+        isimKalan = Gelen.Substring(Gelen.LastIndexOf(Path.DirectorySeparatorChar) + 1)
 
         IsimSonuc = IsimIzle(isimKalan)
-        Klasor = Gelen.Substring(0, Gelen.ToString.LastIndexOf(Path.DirectorySeparatorChar) + 1)
+        Klasor = Gelen.Substring(0, Gelen.LastIndexOf(Path.DirectorySeparatorChar) + 1)
         If isimKalan = IsimSonuc Then
             IsimYen = "1" ' değişmeyecek, sonucu aynı
             Return IsimYen
@@ -47,7 +47,7 @@ Public Class Form1
             Try
                 Rename(Klasor & isimKalan, Klasor & IsimSonuc)
             Catch ex As Exception
-                Debug.WriteLine("**ERROR** : " & ex.Message.ToString)
+                Debug.WriteLine("**ERROR** : " & ex.Message)
                 IsimYen = "2"
                 Return IsimYen
             End Try
@@ -128,7 +128,6 @@ Public Class Form1
             Exit Sub
         End If
 
-        Dim DosyaAdi As String
         Dim DosyaAdiDizi() As String
         Dim Sonuc As Integer
         Dim Sonuc1 As String
@@ -152,20 +151,20 @@ Public Class Form1
             Try
                 DosyaAdiDizi = Directory.GetFiles(If(index < 0, FolderBrowserDialog1.SelectedPath, Me.ListBox1.Items.Item(index)))
             Catch ex As Exception
-                Debug.WriteLine("**ERROR** : " & ex.Message.ToString)
+                Debug.WriteLine("**ERROR** : " & ex.Message)
             End Try
             If Not DosyaAdiDizi Is Nothing Then
                 For index1 As Integer = 0 To UBound(DosyaAdiDizi)
                     Sonuc1 = isimdegistir(DosyaAdiDizi(index1))
                     If Sonuc1 = "0" Then
                         DosyasayisiDegisimBasarili += 1
-                        Me.ToolStripStatusLabel1.Text = "Değişti, " & DosyaAdiDizi(index1).ToString
+                        Me.ToolStripStatusLabel1.Text = "Değişti, " & DosyaAdiDizi(index1)
                     ElseIf Sonuc1 = "1" Then
                         DosyasayisiDegisimDegismedi += 1
-                        Me.ToolStripStatusLabel1.Text = "Atlandı, " & DosyaAdiDizi(index1).ToString
+                        Me.ToolStripStatusLabel1.Text = "Atlandı, " & DosyaAdiDizi(index1)
                     Else
                         DosyasayisiDegisimBasarisiz += 1
-                        Me.ToolStripStatusLabel1.Text = "Dosya adı değiştirilemedi! " & DosyaAdiDizi(index1).ToString
+                        Me.ToolStripStatusLabel1.Text = "Dosya adı değiştirilemedi! " & DosyaAdiDizi(index1)
                     End If
 
 

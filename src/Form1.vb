@@ -32,7 +32,7 @@ Public Class Form1
 
         Dim Klasor As String
         Dim IsimSonuc As String
-        Dim isimKalan, IsimYen As String
+        Dim isimKalan As String
 
         ' The path is split at the last folder separator. For example, "C:\a\b_ş.txt" gives the name
         ' "b_ş.txt" and the folder "C:\a\". Only the name part is cleaned.
@@ -41,18 +41,15 @@ Public Class Form1
         IsimSonuc = IsimIzle(isimKalan)
         Klasor = Gelen.Substring(0, Gelen.LastIndexOf(Path.DirectorySeparatorChar) + 1)
         If isimKalan = IsimSonuc Then
-            IsimYen = "1" ' değişmeyecek, sonucu aynı
-            Return IsimYen
+            Return "1" ' değişmeyecek, sonucu aynı
         Else
             Try
                 Rename(Klasor & isimKalan, Klasor & IsimSonuc)
             Catch ex As Exception
                 Debug.WriteLine("**ERROR** : " & ex.Message)
-                IsimYen = "2"
-                Return IsimYen
+                Return "2"
             End Try
-            IsimYen = "0" ' isim değiştirilmiş
-            Return IsimYen
+            Return "0" ' isim değiştirilmiş
         End If
 
     End Function
